@@ -64,7 +64,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub GroupBox侧键2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub GroupBox侧键2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles GroupBox侧键2.Paint
 
         e.Graphics.DrawString(GroupBox侧键2.Text, GroupBox侧键2.Font, Brushes.Black, 6, 0)
         e.Graphics.DrawLine(Pens.Black, 1, 7, 8, 7)
@@ -75,7 +75,7 @@ Partial Public Class Form1
         e.Graphics.DrawLine(Pens.Black, GroupBox侧键2.Width - 2, 7, GroupBox侧键2.Width - 2, GroupBox侧键2.Height - 2)
     End Sub
 
-    Private Sub GroupBox侧键1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub GroupBox侧键1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles GroupBox侧键1.Paint
 
         e.Graphics.DrawString(GroupBox侧键1.Text, GroupBox侧键1.Font, Brushes.Black, 6, 0)
         e.Graphics.DrawLine(Pens.Black, 1, 7, 8, 7)
@@ -201,7 +201,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub GroupBox19_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub GroupBox19_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles GroupBox19.Paint
 
         e.Graphics.DrawString(GroupBox19.Text, GroupBox19.Font, Brushes.Black, 6, 0)
         e.Graphics.DrawLine(Pens.Black, 1, 7, 8, 7)
@@ -212,7 +212,7 @@ Partial Public Class Form1
         e.Graphics.DrawLine(Pens.Black, GroupBox19.Width - 2, 7, GroupBox19.Width - 2, GroupBox19.Height - 2)
     End Sub
 
-    Private Sub GroupBox20_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub GroupBox20_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles GroupBox20.Paint
 
         e.Graphics.DrawString(GroupBox20.Text, GroupBox20.Font, Brushes.Black, 6, 0)
         e.Graphics.DrawLine(Pens.Black, 1, 7, 8, 7)

@@ -536,8 +536,6 @@ Partial Public Class Form1
 
 
     Public Sub rsr232_Send_HandshakeConnect()
-        ' DiscardNull is on for the session and is turned off again in RSR232_Exit.
-        SerialPort1.DiscardNull = True
         SendDataBuf(0) = &H50
         ' The handshake string must hold at least 12 hex digits. Each pair becomes one byte
         ' through the VB "&h" literal conversion, e.g. "A1" becomes &hA1 = 161. A pair that is not
@@ -654,6 +652,110 @@ Partial Public Class Form1
         Return True
     End Function
 
+    ''' <summary>
+    ''' Runs one session with the radio, a step a tick. MSCommStatus 0 waits for the answer to the
+    ''' handshake, 1 for the password block, 4 for the answer to each frame of the address list,
+    ''' and 6 (set by Dialog_InputPassword) ends on a refused password. A step takes the answer
+    ''' once ReceivedCount bytes have come; until then MSCommTimeOut counts down.
+    ''' </summary>
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        Dim A1(), B1() As Byte
+        If MSCommStatus = 6 Then
+            Timer1.Enabled = False
+            Select Case Language
+                Case "en"
+                    MsgBox("Password error!!!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Type)
+                Case "zh-CHS"
+                    MsgBox("密码错误!!!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Type)
+                Case "zh-CHT"
+                    MsgBox("密碼錯誤!!!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Type)
+            End Select
+            RSR232_Exit()
+            Exit Sub
+        End If
+        If SerialPort1.BytesToRead < ReceivedCount Then
+            If MSCommTimeOut > 0 Then
+                MSCommTimeOut = MSCommTimeOut - 1
+            ElseIf MSCommStatus = 0 And MSCommReconnectionCount < 2 Then
+                ' The handshake is sent three times in all before the session gives up.
+                MSCommReconnectionCount = MSCommReconnectionCount + 1
+                MSCommTimeOut = C_MSCommTimeOut_Tx_Connect
+                rsr232_Send_HandshakeConnect()
+            Else
+                Timer1.Enabled = False
+                Select Case Language
+                    Case "en"
+                        MsgBox("The radio does not answer, check the cable, the port and the radio!!!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Type)
+                    Case "zh-CHS"
+                        MsgBox("对讲机没有应答,请检查连接线、端口和对讲机!!!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Type)
+                    Case "zh-CHT"
+                        MsgBox("對講機沒有應答，請檢查連接線、端口和對講機!!!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Type)
+                End Select
+                RSR232_Exit()
+            End If
+            Exit Sub
+        End If
+        SerialPort1.Read(ReceivedDataBuf, 0, ReceivedCount)
+        Select Case MSCommStatus
+            Case 0
+                If ReceivedDataBuf(0) = Rx_CRC_DATA_OK(0) Then
+                    ' The password block is read first.
+                    SendDataBuf(0) = &H52
+                    SendDataBuf(1) = WR_Parrword_EEPROM_Add_Lendgth_List(0, 0) \ 256
+                    SendDataBuf(2) = WR_Parrword_EEPROM_Add_Lendgth_List(0, 0) Mod 256
+                    SendDataBuf(3) = WR_Parrword_EEPROM_Add_Lendgth_List(0, 1)
+                    SerialPort1.Write(SendDataBuf, 0, 4)
+                    ReceivedCount = SendDataBuf(3) + 4
+                    MSCommTimeOut = C_MSCommTimeOut_Frame
+                    MSCommStatus = 1
+                End If
+            Case 1
+                ' As in Dialog_InputPassword: the header, then the password padded with FF or 00.
+                A1 = New Byte() {&H57, SendDataBuf(1), SendDataBuf(2), SendDataBuf(3), &HFF, &HFF, &HFF, &HFF, &HFF, &HFF}
+                B1 = New Byte() {&H57, SendDataBuf(1), SendDataBuf(2), SendDataBuf(3), 0, 0, 0, 0, 0, 0}
+                System.Text.Encoding.ASCII.GetBytes(Rw_PasswordStr, 0, Rw_PasswordStr.Length, A1, 4)
+                System.Text.Encoding.ASCII.GetBytes(Rw_PasswordStr, 0, Rw_PasswordStr.Length, B1, 4)
+                If JudgeArrayDataIsSame(A1, ReceivedDataBuf) Or JudgeArrayDataIsSame(B1, ReceivedDataBuf) Then
+                    MSCommTimeOut = C_MSCommTimeOut_Frame
+                    MSCommStatus = 4
+                    Select Case MscommCom
+                        Case "Write", "Write_Parrword"
+                            Tx_WriteDataCOM_Frame()
+                        Case "Read", "Read_Parrword"
+                            Tx_ReadDataCOM_Frame()
+                    End Select
+                Else
+                    ' The dialog sets status 4 and sends the first frame, or 6, and starts Timer1 again.
+                    Timer1.Enabled = False
+                    Dialog_InputPassword.ShowDialog()
+                End If
+            Case 4
+                Select Case MscommCom
+                    Case "Write", "Write_Parrword"
+                        If ReceivedDataBuf(0) <> Rx_CRC_DATA_OK(0) Then Exit Sub
+                    Case "Read", "Read_Parrword"
+                        If ReceivedDataBuf(0) <> &H57 Or ReceivedDataBuf(1) <> SendDataBuf(1) Or ReceivedDataBuf(2) <> SendDataBuf(2) Then Exit Sub
+                        WriteDataToPC_EEPROM_Byte()
+                End Select
+                Rw_EEPROM_Add_Length_ListIndex = Rw_EEPROM_Add_Length_ListIndex + 1
+                MSCommTimeOut = C_MSCommTimeOut_Frame
+                If Rw_EEPROM_Add_Length_ListIndex < Rw_EEPROM_Add_Length_ListSum Then
+                    Select Case MscommCom
+                        Case "Write", "Write_Parrword"
+                            Tx_WriteDataCOM_Frame()
+                        Case "Read", "Read_Parrword"
+                            Tx_ReadDataCOM_Frame()
+                    End Select
+                Else
+                    RSR232_SendCom(Tx_MSCommFinish(0))
+                    RSR232_Exit()
+                    If MscommCom = "Read" Then
+                        Channel_Data_Read()
+                    End If
+                End If
+        End Select
+    End Sub
+
     Public Sub RSR232_SendCom(ByVal CloseCom As Byte)
         ' Reuses byte 0 of SendDataBuf and overwrites any frame header there.
         SendDataBuf(0) = CloseCom
@@ -668,7 +770,6 @@ Partial Public Class Form1
         MSCommTimeOut = 0
         MSCommStatus = 0
         ReceivedCount = 1
-        SerialPort1.DiscardNull = False
         If (SerialPort1.IsOpen) Then
             Try
                 SerialPort1.Close()

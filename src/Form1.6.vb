@@ -126,6 +126,108 @@ Partial Public Class Form1
         End If
     End Sub
 
+    '**************************频率: 4 字节 BCD, 单位 10Hz, 低字节在前 (446.00625 -> 25 06 60 44)**************************
+    Public Sub Channel_Freq_Write(ByVal Address As Integer, ByVal Freq As Double)
+        Dim Value As Long = Math.Round(Freq * 100000)
+        For i As Integer = 0 To 3
+            Channel_Data_Byte(Address + i) = ((Value Mod 100) \ 10) * 16 + Value Mod 10
+            Value = Value \ 100
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Nothing for an erased channel (4 bytes FF), else the MHz text the grid uses.
+    ''' </summary>
+    Public Function Channel_Freq(ByVal Address As Integer) As String
+        Dim Value As Long = 0
+        If Channel_Data_Byte(Address) = &HFF And Channel_Data_Byte(Address + 1) = &HFF And Channel_Data_Byte(Address + 2) = &HFF And Channel_Data_Byte(Address + 3) = &HFF Then
+            Return Nothing
+        End If
+        For i As Integer = 3 To 0 Step -1
+            Value = Value * 100 + (Channel_Data_Byte(Address + i) >> 4) * 10 + (Channel_Data_Byte(Address + i) And &HF)
+        Next
+        Return String.Format("{0:000.00000}", Value / 100000)
+    End Function
+
+    '**************************亚音: 2 字节, 关 = FF FF; CTCSS = 频率x10 的 BCD; DCS = 3 位 BCD, 高字节 &H80 (N) 或 &HC0 (I)**************************
+    Public Sub CTCSS_DCS_Freq_Write(ByVal Address As Integer, ByVal Tone As String, ByVal Mode As String)
+        Dim Value As Integer
+        Dim Flag As Byte = 0
+        Dim ToneOff As String = IIf(Mode = "解码", Column亚音频解码.Items(0), Column亚音频编码.Items(0))
+        If Tone = "" Or Tone = ToneOff Then
+            Channel_Data_Byte(Address) = &HFF
+            Channel_Data_Byte(Address + 1) = &HFF
+            Exit Sub
+        ElseIf Tone.StartsWith("D") Then
+            Value = CInt(Tone.Substring(1, 3))
+            Flag = IIf(Tone.EndsWith("I"), &HC0, &H80)
+        Else
+            Value = Math.Round(CDbl(Tone) * 10)
+        End If
+        For i As Integer = 0 To 1
+            Channel_Data_Byte(Address + i) = ((Value Mod 100) \ 10) * 16 + Value Mod 10
+            Value = Value \ 100
+        Next
+        Channel_Data_Byte(Address + 1) = Channel_Data_Byte(Address + 1) Or Flag
+    End Sub
+
+    Public Function CTCSS_DCS_Freq(ByVal Address As Integer, ByVal Mode As String) As String
+        Dim Low As Byte = Channel_Data_Byte(Address)
+        Dim High As Byte = Channel_Data_Byte(Address + 1)
+        Dim Value As Integer
+        If Low = &HFF And High = &HFF Then
+            Return IIf(Mode = "解码", Column亚音频解码.Items(0), Column亚音频编码.Items(0))
+        End If
+        Value = ((High >> 4) And 3) * 1000 + (High And &HF) * 100 + (Low >> 4) * 10 + (Low And &HF)
+        If High And &H80 Then
+            Return "D" & Format(Value, "000") & IIf(High And &H40, "I", "N")
+        End If
+        Return String.Format("{0:###.0}", Value / 10)
+    End Function
+
+    '**************************扫描添加: 每个信道一位, 从 Address 开始**************************
+    Public Sub CHStatus_Write(ByVal Channel As Integer, ByVal Status As String, ByVal Address As Integer)
+        If Status = "添加" Then
+            Channel_Data_Byte(Address + Channel \ 8) = Channel_Data_Byte(Address + Channel \ 8) Or (1 << (Channel Mod 8))
+        Else
+            Channel_Data_Byte(Address + Channel \ 8) = Channel_Data_Byte(Address + Channel \ 8) And Not (1 << (Channel Mod 8))
+        End If
+    End Sub
+
+    Public Function CHStatus_Read(ByVal Channel As Integer, ByVal Address As Integer) As Boolean
+        Return (Channel_Data_Byte(Address + Channel \ 8) And (1 << (Channel Mod 8))) <> 0
+    End Function
+
+    '**************************DTMF: 16 字节, 每键一字节 (0-9, A-D = 10-13, * = 14, # = 15), 其余 FF**************************
+    Public Sub Get_DTMFCode(ByVal Address As Integer, ByVal Code As String)
+        For i As Integer = 0 To 15
+            If i < Code.Length Then
+                Channel_Data_Byte(Address + i) = InStr("0123456789ABCD*#", UCase(Code.Chars(i))) - 1
+            Else
+                Channel_Data_Byte(Address + i) = &HFF
+            End If
+        Next
+    End Sub
+
+    Public Function Get_DTMF(ByVal Address As Integer, ByVal Sum As Integer) As String
+        Dim Code As String = ""
+        For i As Integer = 0 To Sum - 1
+            If Channel_Data_Byte(Address + i) = &HFF Then Exit For
+            Code = Code & Mid("0123456789ABCD*#", Channel_Data_Byte(Address + i) + 1, 1)
+        Next
+        Return Code
+    End Function
+
+    ''' <summary>
+    ''' True when b holds a's value at every index of a.
+    ''' </summary>
+    Public Function JudgeArrayDataIsSame(ByVal a() As Byte, ByVal b() As Byte) As Boolean
+        For i As Integer = 0 To UBound(a)
+            If a(i) <> b(i) Then Return False
+        Next
+        Return True
+    End Function
+
     Public Sub Channel_Data_Write()
         Dim Temp As Integer
         Dim AddressTemp As Int32
@@ -261,7 +363,7 @@ Partial Public Class Form1
             DataGridView1.Item("Column接收频率", Temp).Value = Channel_Freq(Temp * 16 + 16 + 0) '接收频率    
             DataGridView1.Item("Column发射频率", Temp).Value = Channel_Freq(Temp * 16 + 16 + 4) '发射频率
             ' The channel column is filled from the RX frequency before the empty-channel check.
-            DataGridView1.Item("Column信道", Temp).Value = Column信道.Items(CInt(FreqNo(CDbl(DataGridView1.Item("Column接收频率", Temp).Value))))
+            DataGridView1.Item("Column信道", Temp).Value = Column信道.Items(CInt(get_FreqNo(CDbl(DataGridView1.Item("Column接收频率", Temp).Value))))
 
             F_None = False
             If DataGridView1.Item("Column接收频率", Temp).Value = "" Then
@@ -279,7 +381,7 @@ Partial Public Class Form1
                     DataGridView1.Item("Column亚音频解码", Temp).Value = CTCSSConfig(CTCSS_DCS_Freq(Temp * 16 + 16 + 8, "解码")) '解码亚音频
                     DataGridView1.Item("Column亚音频编码", Temp).Value = CTCSSConfig(CTCSS_DCS_Freq(Temp * 16 + 16 + 10, "编码")) '编码亚音频
                     ' The signalling column follows the decode tone, not the encode tone.
-                    DataGridView1.Item("Column信令", Temp).Value = Column信令.Items(CInt(ToneNo(DataGridView1.Item("Column亚音频解码", Temp).Value))) '信令
+                    DataGridView1.Item("Column信令", Temp).Value = Column信令.Items(CInt(get_ToneNo(DataGridView1.Item("Column亚音频解码", Temp).Value))) '信令
                     DataGridView1.Item("Column繁忙禁发", Temp).Value = Column繁忙禁发.Items(Channel_Data_Byte(Temp * 16 + 16 + 13) And Bit0)
                     DataGridView1.Item("Column特殊亚音", Temp).Value = Column特殊亚音.Items((Channel_Data_Byte(Temp * 16 + 16 + 13) And Bit1) >> 1)
                     DataGridView1.Item("Column宽窄带", Temp).Value = Column宽窄带.Items((Channel_Data_Byte(Temp * 16 + 16 + 13) And Bit4) >> 4)
@@ -374,7 +476,7 @@ Partial Public Class Form1
     ''' Order matters. EndEdit commits pending cell edits so WriteLine_Text saves them, and the
     ''' culture is set before Language_rs applies resources.
     ''' </summary>
-    Private Sub ToolStripLabel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripLabel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripLabel1.Click
         '“zh-CHS”简体中文
         DataGridView1.EndEdit()
         DataGridView2.EndEdit()
@@ -400,7 +502,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Same sequence as the Simplified Chinese handler, with "en".
     ''' </summary>
-    Private Sub ToolStripLabel2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripLabel2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripLabel2.Click
         '“en”  英文
         DataGridView1.EndEdit()
         DataGridView2.EndEdit()
@@ -423,7 +525,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Same sequence as the Simplified Chinese handler, with "zh-CHT".
     ''' </summary>
-    Private Sub ToolStripLabel繁_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripLabel繁_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripLabel繁.Click
         '"zh-CHT" 繁体中文
         DataGridView1.EndEdit()
         DataGridView2.EndEdit()

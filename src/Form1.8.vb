@@ -496,13 +496,13 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ComboBox侧键1短按_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox侧键1短按_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox侧键1短按.Click
         ' keybuf keeps the index from before a change so the SelectedIndexChanged handler can
         ' restore it. keybuf is shared by every side-key combo, so it holds the index captured by
         ' the last Click.
         publicva.keybuf = ComboBox侧键1短按.SelectedIndex
     End Sub
-    Private Sub ComboBox侧键1短按_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox侧键1短按_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox侧键1短按.SelectedIndexChanged
         ' Rules are skipped while F_ReadFile is set, so combinations loaded from a file stay as
         ' read.
         If publicva.F_ReadFile Then Exit Sub
@@ -535,10 +535,10 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ComboBox侧键1长按_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox侧键1长按_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox侧键1长按.Click
         publicva.keybuf = ComboBox侧键1长按.SelectedIndex
     End Sub
-    Private Sub ComboBox侧键1长按_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox侧键1长按_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox侧键1长按.SelectedIndexChanged
         If publicva.F_ReadFile Then Exit Sub
 
         If ComboBox侧键1短按.SelectedIndex = 5 Or ComboBox侧键1长按.SelectedIndex = 5 Then
@@ -549,10 +549,10 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ComboBox侧键2短按_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox侧键2短按_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox侧键2短按.Click
         publicva.keybuf = ComboBox侧键2短按.SelectedIndex
     End Sub
-    Private Sub ComboBox侧键2短按_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox侧键2短按_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox侧键2短按.SelectedIndexChanged
         If publicva.F_ReadFile Then Exit Sub
 
         ' Same rule as key 1: index 10 on the short press is refused if key 1 already has it.
@@ -575,10 +575,10 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ComboBox侧键2长按_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox侧键2长按_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox侧键2长按.Click
         publicva.keybuf = ComboBox侧键2长按.SelectedIndex
     End Sub
-    Private Sub ComboBox侧键2长按_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox侧键2长按_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox侧键2长按.SelectedIndexChanged
         If publicva.F_ReadFile Then Exit Sub
 
         If ComboBox侧键2短按.SelectedIndex = 5 Or ComboBox侧键2长按.SelectedIndex = 5 Then

@@ -118,14 +118,14 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TextBox_握手字符串_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox_握手字符串_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox_握手字符串.TextChanged
         UartHandshakeComStr = TextBox_握手字符串.Text()
     End Sub
     ''' <summary>
     ''' EndEdit commits any cell still being edited in both grids, so the write dialog sees the
     ''' values currently on screen.
     ''' </summary>
-    Private Sub Button修改_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button修改_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button修改.Click
         F_Debugging = False
         UARTComString = "Write_Parrword"
         Me.DataGridView1.EndEdit()
@@ -133,7 +133,7 @@ Partial Public Class Form1
         写频提示框.ShowDialog()
     End Sub
 
-    Private Sub CheckBox_发射结束提示音_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_发射结束提示音_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_发射结束提示音.CheckedChanged
         If (CheckBox_发射结束提示音.Checked) Then
             CheckBoxRoger.Visible = True
         Else
@@ -141,7 +141,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub CheckBox_尾音消除_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_尾音消除_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_尾音消除.CheckedChanged
         If (CheckBox_尾音消除.Checked) Then
             CheckBox消尾音.Visible = True
         Else
@@ -149,7 +149,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub CheckBox_特殊亚音选组_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_特殊亚音选组_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_特殊亚音选组.CheckedChanged
         If (CheckBox_特殊亚音选组.Checked) Then
             ComboBox_特殊亚音选组.Visible = True
             Label123.Visible = True
@@ -189,7 +189,7 @@ Partial Public Class Form1
             GroupBox侧键2.Visible = True
         End If
     End Sub
-    Private Sub CheckBox_PTTID延时_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_PTTID延时_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_PTTID延时.CheckedChanged
         If (CheckBox_PTTID延时.Checked) Then
             ComboBox_PTTID延时.Visible = True
             Label125.Visible = True
@@ -200,7 +200,7 @@ Partial Public Class Form1
         GropuBoxDTMFVisible()
     End Sub
 
-    Private Sub CheckBox_开机显示_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_开机显示_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_开机显示.CheckedChanged
         If (CheckBox_开机显示.Checked) Then
             ComboBox_开机显示.Visible = True
             Label124.Visible = True
@@ -210,7 +210,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub CheckBox_侧键1短按_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_侧键1短按_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_侧键1短按.CheckedChanged
         If (CheckBox_侧键1短按.Checked) Then
             ComboBox侧键1短按.Visible = True
             Label侧键1短按.Visible = True
@@ -221,7 +221,7 @@ Partial Public Class Form1
         GropuBoxKey1Visible()
     End Sub
 
-    Private Sub CheckBox_侧键1长按_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_侧键1长按_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_侧键1长按.CheckedChanged
         If (CheckBox_侧键1长按.Checked) Then
             ComboBox侧键1长按.Visible = True
             Label侧键1长按.Visible = True
@@ -232,7 +232,7 @@ Partial Public Class Form1
         GropuBoxKey1Visible()
     End Sub
 
-    Private Sub CheckBox_侧键2短按_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_侧键2短按_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_侧键2短按.CheckedChanged
         If (CheckBox_侧键2短按.Checked) Then
             ComboBox侧键2短按.Visible = True
             Label6.Visible = True
@@ -243,7 +243,7 @@ Partial Public Class Form1
         GropuBoxKey2Visible()
     End Sub
 
-    Private Sub CheckBox_侧键2长按_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_侧键2长按_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_侧键2长按.CheckedChanged
         If (CheckBox_侧键2长按.Checked) Then
             ComboBox侧键2长按.Visible = True
             Label5.Visible = True
@@ -254,7 +254,7 @@ Partial Public Class Form1
         GropuBoxKey2Visible()
     End Sub
 
-    Private Sub CheckBox_PTTID发射开始码_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_PTTID发射开始码_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_PTTID发射开始码.CheckedChanged
         If (CheckBox_PTTID发射开始码.Checked) Then
             TextBox发射开始码.Visible = True
             Label69.Visible = True
@@ -266,7 +266,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub CheckBox_PTTID发射结束码_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_PTTID发射结束码_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_PTTID发射结束码.CheckedChanged
         If (CheckBox_PTTID发射结束码.Checked) Then
             TextBox发射结束码.Visible = True
             Label70.Visible = True
@@ -277,7 +277,7 @@ Partial Public Class Form1
         GropuBoxDTMFVisible()
     End Sub
 
-    Private Sub CheckBox_功率标志_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_功率标志_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_功率标志.CheckedChanged
         If (CheckBox_功率标志.Checked) Then
             Column发射功率.Visible = True
         Else
@@ -285,7 +285,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub CheckBox_PTTID_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_PTTID_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_PTTID.CheckedChanged
         If (CheckBox_PTTID.Checked) Then
             ColumnDTMF.Visible = True
         Else
@@ -303,7 +303,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub NumericUpDown_信道总数_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumericUpDown_信道总数_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown_信道总数.ValueChanged
         ' The channel grid always has exactly as many rows as the channel count.
         CHANNELNUMBEL = NumericUpDown_信道总数.Value
         DataGridView1.RowCount = CHANNELNUMBEL
@@ -545,7 +545,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub TextBox发射开始码_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox发射开始码_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox发射开始码.KeyPress
         '此种方式不支持中文
         If Char.IsDigit(e.KeyChar) Or e.KeyChar = "#" Or e.KeyChar = "*" Or _
            e.KeyChar = "A" Or e.KeyChar = "B" Or e.KeyChar = "C" Or e.KeyChar = "D" _
@@ -555,7 +555,7 @@ Partial Public Class Form1
             e.Handled = True
         End If
     End Sub
-    Private Sub TextBox发射结束码_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox发射结束码_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox发射结束码.KeyPress
         '此种方式不支持中文
         If Char.IsDigit(e.KeyChar) Or e.KeyChar = "#" Or e.KeyChar = "*" Or _
            e.KeyChar = "A" Or e.KeyChar = "B" Or e.KeyChar = "C" Or e.KeyChar = "D" _
