@@ -259,7 +259,7 @@ Partial Public Class Form1
                 Channel_Freq_Write(Temp * 16 + 16 + 4, CDbl(DataGridView1.Item("Column发射频率", Temp).Value)) '发射频率
                 CTCSS_DCS_Freq_Write(Temp * 16 + 16 + 8, DataGridView1.Item("Column亚音频解码", Temp).Value, "解码") '解码亚音频
                 CTCSS_DCS_Freq_Write(Temp * 16 + 16 + 10, DataGridView1.Item("Column亚音频编码", Temp).Value, "编码") '编码亚音频
-                ' Flags byte: bit 0 busy lockout, bit 1 special tone, bit 4 bandwidth, bit 5
+                ' Flags byte: bit 0 busy lockout, bit 1 special tone, bit 4 bandwidth, bits 5-6
                 ' power. The fields are added, not masked, so each index must stay within its own
                 ' bit width.
                 Channel_Data_Byte(Temp * 16 + 16 + 13) = CByte(Column繁忙禁发.Items.IndexOf(DataGridView1.Item("Column繁忙禁发", Temp).Value))
@@ -385,7 +385,7 @@ Partial Public Class Form1
                     DataGridView1.Item("Column繁忙禁发", Temp).Value = Column繁忙禁发.Items(Channel_Data_Byte(Temp * 16 + 16 + 13) And Bit0)
                     DataGridView1.Item("Column特殊亚音", Temp).Value = Column特殊亚音.Items((Channel_Data_Byte(Temp * 16 + 16 + 13) And Bit1) >> 1)
                     DataGridView1.Item("Column宽窄带", Temp).Value = Column宽窄带.Items((Channel_Data_Byte(Temp * 16 + 16 + 13) And Bit4) >> 4)
-                    DataGridView1.Item("Column发射功率", Temp).Value = Column发射功率.Items((Channel_Data_Byte(Temp * 16 + 16 + 13) And Bit5) >> 5)
+                    DataGridView1.Item("Column发射功率", Temp).Value = Column发射功率.Items((Channel_Data_Byte(Temp * 16 + 16 + 13) And (Bit5 Or Bit6)) >> 5)
                     DataGridView1.Item("ColumnDTMF", Temp).Value = ColumnDTMF.Items(Channel_Data_Byte(Temp * 16 + 16 + 14) And Bit0)
                     If CHStatus_Read(Temp, 382) Then  '扫描删除
                         DataGridView1.Item("Column扫描添加", Temp).Value = Column扫描添加.Items(1)  '删除

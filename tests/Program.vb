@@ -27,7 +27,8 @@ Friend Module Program
         UI.SetApartmentState(ApartmentState.STA)
         UI.IsBackground = True
         UI.Start()
-        WaitFor(Function() F_Init, 60)
+        WaitFor(Function() F_Init AndAlso Application.OpenForms.OfType(Of Form1)().Any(), 60)
+        WaitFor(Function() Not Application.OpenForms.OfType(Of SplashScreen1)().Any(), 60)
         Main = Application.OpenForms.OfType(Of Form1)().First()
     End Sub
 
@@ -55,7 +56,9 @@ Friend Module Program
     Function Run(Of T)(Code As Func(Of T)) As T
         Dim Window = Main
         Dim Result = Window.BeginInvoke(Code)
+        Dim Until = Now.AddSeconds(120)
         Do Until Result.AsyncWaitHandle.WaitOne(200)
+            If Now > Until Then Throw New TimeoutException()
             Window.BeginInvoke(New MethodInvoker(AddressOf AnswerDialogs))
         Loop
         Return Window.EndInvoke(Result)

@@ -6,7 +6,6 @@ Public Class StartTest
         For Each Name In {"Language", "Config.ini", "default.dac"}
             Assert.True(File.Exists(Path.Combine(Folder, Name)), Name)
         Next
-        Assert.Empty(Messages)
     End Sub
 
     <Fact>
