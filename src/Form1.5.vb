@@ -660,20 +660,11 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Dim A1(), B1() As Byte
+        Dim Message() As String = Nothing
+        Dim Waiting As Boolean = SerialPort1.BytesToRead < ReceivedCount
         If MSCommStatus = 6 Then
-            Timer1.Enabled = False
-            Select Case Language
-                Case "en"
-                    MsgBox("Password error!!!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Type)
-                Case "zh-CHS"
-                    MsgBox("密码错误!!!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Type)
-                Case "zh-CHT"
-                    MsgBox("密碼錯誤!!!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Type)
-            End Select
-            RSR232_Exit()
-            Exit Sub
-        End If
-        If SerialPort1.BytesToRead < ReceivedCount Then
+            Message = New String() {"Password error!!!", "密码错误!!!", "密碼錯誤!!!"}
+        ElseIf Waiting Then
             If MSCommTimeOut > 0 Then
                 MSCommTimeOut = MSCommTimeOut - 1
             ElseIf MSCommStatus = 0 And MSCommReconnectionCount < 2 Then
@@ -682,19 +673,23 @@ Partial Public Class Form1
                 MSCommTimeOut = C_MSCommTimeOut_Tx_Connect
                 rsr232_Send_HandshakeConnect()
             Else
-                Timer1.Enabled = False
-                Select Case Language
-                    Case "en"
-                        MsgBox("The radio does not answer, check the cable, the port and the radio!!!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Type)
-                    Case "zh-CHS"
-                        MsgBox("对讲机没有应答,请检查连接线、端口和对讲机!!!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Type)
-                    Case "zh-CHT"
-                        MsgBox("對講機沒有應答，請檢查連接線、端口和對講機!!!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Type)
-                End Select
-                RSR232_Exit()
+                Message = New String() {"The radio does not answer, check the cable, the port and the radio!!!", "对讲机没有应答,请检查连接线、端口和对讲机!!!", "對講機沒有應答，請檢查連接線、端口和對講機!!!"}
             End If
-            Exit Sub
         End If
+        ' The session ends with the message in the language shown (English, 简体, 繁體).
+        If Message IsNot Nothing Then
+            Timer1.Enabled = False
+            Select Case Language
+                Case "en"
+                    MsgBox(Message(0), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Type)
+                Case "zh-CHS"
+                    MsgBox(Message(1), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Type)
+                Case "zh-CHT"
+                    MsgBox(Message(2), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Type)
+            End Select
+            RSR232_Exit()
+        End If
+        If Message IsNot Nothing Or Waiting Then Exit Sub
         SerialPort1.Read(ReceivedDataBuf, 0, ReceivedCount)
         Select Case MSCommStatus
             Case 0
