@@ -5,9 +5,8 @@
 Public Class CodecTest
     ' Row 0: a CTCSS pair, wide, low power, scan on; row 1 empty; row 2: a DCS pair, narrow, high power, scan off.
     Private Sub FillGridAndOptions()
-        Answers.Enqueue(MsgBoxResult.Yes)
+        Renew()
         Run(Sub()
-                Main.新建NToolStripMenuItem.PerformClick()
                 With Main
                     SetRow(0, "446.00625", "446.00625", "88.5", "88.5", .Column繁忙禁发.Items(1), .Column特殊亚音.Items(0), .Column宽窄带.Items(1), .Column发射功率.Items(0), .ColumnDTMF.Items(1), .Column扫描添加.Items(1))
                     SetRow(2, "462.12500", "467.12500", "D023N", "D754I", .Column繁忙禁发.Items(0), .Column特殊亚音.Items(1), .Column宽窄带.Items(0), .Column发射功率.Items(2), .ColumnDTMF.Items(0), .Column扫描添加.Items(0))
@@ -74,8 +73,7 @@ Public Class CodecTest
                 Main.DataGridView1.Item("Column信令", 2).Value = Main.Column信令.Items(0)
             End Sub)
         Dim Written = Snapshot()
-        Answers.Enqueue(MsgBoxResult.Yes)
-        Run(Sub() Main.新建NToolStripMenuItem.PerformClick())
+        Renew()
         Assert.NotEqual(Written, Snapshot())
         Run(Sub() Main.Channel_Data_Read())
         Assert.Equal(Written, Snapshot())

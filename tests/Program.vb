@@ -45,6 +45,13 @@ Friend Module Program
             End Sub)
     End Sub
 
+    ''' <summary>新建, answered Yes: empty grid, options reset; its prompt is not kept in Messages.</summary>
+    Sub Renew()
+        Answers.Enqueue(MsgBoxResult.Yes)
+        Run(Sub() Main.新建NToolStripMenuItem.PerformClick())
+        Messages.Clear()
+    End Sub
+
     Sub WaitFor(Condition As Func(Of Boolean), Seconds As Integer)
         Dim Until = Now.AddSeconds(Seconds)
         Do Until Condition()

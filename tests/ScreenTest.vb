@@ -17,9 +17,7 @@ Public Class ScreenTest
         Start()
         OnDialog = Nothing
         Answers.Clear()
-        Answers.Enqueue(MsgBoxResult.Yes)
-        Run(Sub() Main.新建NToolStripMenuItem.PerformClick())
-        Messages.Clear()
+        Renew()
     End Sub
 
     ''' <summary>Types Text into a cell of the channel grid and leaves it, as a user does.</summary>

@@ -58,13 +58,6 @@ Public Class SerialTest
         ChoosePort(Nothing)
     End Sub
 
-    ''' <summary>新建, answered Yes: empty grid, options reset.</summary>
-    Sub Renew()
-        Answers.Enqueue(MsgBoxResult.Yes)
-        Run(Sub() Main.新建NToolStripMenuItem.PerformClick())
-        Messages.Clear()
-    End Sub
-
     Shared Function Bytes(Hex As String) As Byte()
         Return Hex.Split(" "c).Select(Function(h) Convert.ToByte(h, 16)).ToArray()
     End Function
