@@ -344,8 +344,8 @@ Partial Public Class Form1
                     Channel_Nop(rowindex)
                 Else
                     Try
-                        DataGridView1.Item("Column接收频率", rowindex).Value = ChannelFreqTbl(freqname - 1)
-                        DataGridView1.Item("Column发射频率", rowindex).Value = ChannelFreqTbl(freqname - 1)
+                        DataGridView1.Item("Column接收频率", rowindex).Value = String.Format("{0:000.00000}", ChannelFreqTbl(freqname - 1))
+                        DataGridView1.Item("Column发射频率", rowindex).Value = String.Format("{0:000.00000}", ChannelFreqTbl(freqname - 1))
                         If "" = Ftype Then
                             Channel_Reset()
                         End If
@@ -357,11 +357,11 @@ Partial Public Class Form1
             Case 5
                 Dim freqname As Integer
 
-                ' Column信令 item 0 copies its text to both tone columns. Items 1 to 38 map to
-                ' CTCSSTBL(0) to CTCSSTBL(37). Later items are also copied as text into both tone
-                ' columns.
+                ' Column信令 item 0, and a value not in the list (index -1, e.g. a blank cell), copy
+                ' their text to both tone columns. Items 1 to 38 map to CTCSSTBL(0) to CTCSSTBL(37).
+                ' Later items are also copied as text into both tone columns.
                 freqname = Column信令.Items.IndexOf(DataGridView1.Item("Column信令", rowindex).Value)
-                If (freqname = 0) Then
+                If (freqname <= 0) Then
                     DataGridView1.Item("Column亚音频编码", rowindex).Value = DataGridView1.Item("Column信令", rowindex).Value
                     DataGridView1.Item("Column亚音频解码", rowindex).Value = DataGridView1.Item("Column信令", rowindex).Value
                 ElseIf (freqname < 39) Then
@@ -593,7 +593,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub COMToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles COMToolStripMenuItem.Click
+    Private Sub COMToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles COMToolStripMenuItem.Click, COMToolStripMenuItem.DropDown
         Dim COM_SelectIndex_TMP As Integer
         COM_SelectIndex_TMP = COMToolStripMenuItem.ComboBox.SelectedIndex
         COMToolStripMenuItem.ComboBox.Items.Clear()
@@ -610,7 +610,7 @@ Partial Public Class Form1
         COM_SelectIndex = COMToolStripMenuItem.ComboBox.SelectedIndex
     End Sub
 
-    Private Sub COMToolStripMenuItem_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles COMToolStripMenuItem.LostFocus
+    Private Sub COMToolStripMenuItem_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles COMToolStripMenuItem.LostFocus, COMToolStripMenuItem.TextChanged
         ToolStripStatusLabel端口.Text = COMToolStripMenuItem.ComboBox.Text
         ' The PortName setter throws on an invalid name such as an empty string; COM1 is used
         ' then.

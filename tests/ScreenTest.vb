@@ -21,7 +21,7 @@ Public Class ScreenTest
     End Sub
 
     ''' <summary>Types Text into a cell of the channel grid and leaves it, as a user does.</summary>
-    Private Shared Sub Type(Row As Integer, Col As Integer, Text As String)
+    Friend Shared Sub Type(Row As Integer, Col As Integer, Text As String)
         Dim Grid = Main.DataGridView1
         Main.TabControl嵌入信息.SelectedTab = Main.TabPage1
         Grid.CurrentCell = Grid(Col, Row)
@@ -131,6 +131,18 @@ Public Class ScreenTest
                 End With
             End Sub)
         Assert.Equal({"请在接收频率和发射频率框中输入5K和6.25K的倍数,并在最大值和最小值之间", "输入的数据格式不对"}, Messages)
+
+        ' After 新建 row 4 keeps its preset with a blank 信令: editing that cell and leaving it changes nothing.
+        Renew()
+        Run(Sub()
+                Dim All = Enumerable.Range(0, 21).ToArray()
+                Dim Row = Cells(4, All)
+                Main.DataGridView1.CurrentCell = Main.DataGridView1(5, 4)
+                Main.DataGridView1.BeginEdit(True)
+                Main.DataGridView1.EndEdit()
+                Assert.Equal(Row, Cells(4, All))
+                Assert.Equal("3", Cells(4, 4))
+            End Sub)
     End Sub
 
     <Fact>

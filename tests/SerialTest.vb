@@ -116,13 +116,13 @@ Public Class SerialTest
         File.Delete(Path.Combine(Dir, "radio-pty"))
     End Sub
 
-    ''' <summary>As a user: click the COM item (refreshes the list), choose a port, leave it.</summary>
+    ''' <summary>As a user under Mono: open the COM list (refreshes it), pick a port, close it.</summary>
     Sub ChoosePort(Name As String)
         Run(Sub()
-                Dim Item = Main.COMToolStripMenuItem
-                Item.PerformClick()
-                If Name IsNot Nothing Then Item.ComboBox.SelectedIndex = Item.ComboBox.Items.IndexOf(Name)
-                GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Item.ComboBox, {EventArgs.Empty})
+                Dim Box = Main.COMToolStripMenuItem.ComboBox
+                Box.DroppedDown = True
+                If Name IsNot Nothing Then Box.SelectedIndex = Box.Items.IndexOf(Name)
+                Box.DroppedDown = False
             End Sub)
     End Sub
 
@@ -228,6 +228,16 @@ Public Class SerialTest
             Assert.NotNull(M)
             AssertAt(M, 16, P.Item3)
         Next
+    End Sub
+
+    <Fact>
+    Sub PresetChosenInTheGridIsWrittenWithItsFrequency()
+        StartRadio(Enumerable.Repeat(CByte(&HFF), &H8000).ToArray())
+        Run(Sub() ScreenTest.Type(3, 4, "3"))
+        Dim M = Session(Sub() Main.ToolStripButton4.PerformClick())
+        Assert.NotNull(M)
+        AssertAt(M, 16 + 16 * 3, "25 31 60 44 25 31 60 44")
+        Assert.Empty(Messages)
     End Sub
 
     <Fact>
