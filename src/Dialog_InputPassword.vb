@@ -28,9 +28,11 @@ Public Class Dialog_InputPassword
 
         str = TextBox1.Text
         ' Text fills bytes 4 to 9 after the header; unused bytes stay 255 in A1 and 0 in B1, so
-        ' either padding matches. More than six characters makes GetBytes throw.
-        System.Text.Encoding.ASCII.GetBytes(str, 0, str.Length, A1, 4)
-        System.Text.Encoding.ASCII.GetBytes(str, 0, str.Length, B1, 4)
+        ' either padding matches. Longer text cannot be the radio's password, only the master one.
+        If str.Length <= 6 Then
+            System.Text.Encoding.ASCII.GetBytes(str, 0, str.Length, A1, 4)
+            System.Text.Encoding.ASCII.GetBytes(str, 0, str.Length, B1, 4)
+        End If
 
         ' The master password matches by plain text compare.
         If ((Form1.JudgeArrayDataIsSame(B1, ReceivedDataBuf) Or Form1.JudgeArrayDataIsSame(A1, ReceivedDataBuf)) Or (str = Form1.TextBox_万能密码.Text)) Then

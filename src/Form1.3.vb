@@ -399,6 +399,7 @@ Partial Public Class Form1
 
             c = e.Control
 
+            RemoveHandler c.KeyPress, AddressOf Cells_KeyPress
             AddHandler c.KeyPress, AddressOf Cells_KeyPress
 
         ElseIf Me.DataGridView1.CurrentCellAddress.X = 2 Or Me.DataGridView1.CurrentCellAddress.X = 3 Then
@@ -417,6 +418,7 @@ Partial Public Class Form1
 
             c2 = e.Control
 
+            RemoveHandler c2.KeyPress, AddressOf Cells_KeyPress
             AddHandler c2.KeyPress, AddressOf Cells_KeyPress
         End If
 
@@ -483,6 +485,9 @@ Partial Public Class Form1
 
                 End If
 
+            ElseIf Me.DataGridView1.CurrentCell.ColumnIndex < 2 And Not Char.IsControl(e.KeyChar) Then
+                ' Frequency columns accept only digits, '.' and editing keys such as Ctrl+V.
+                e.Handled = True
             End If
 
             ' Tone columns accept only digits, '.', backspace and upper-case D, N and I.
@@ -595,12 +600,13 @@ Partial Public Class Form1
 
     Private Sub COMToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles COMToolStripMenuItem.Click, COMToolStripMenuItem.DropDown
         Dim COM_SelectIndex_TMP As Integer
-        COM_SelectIndex_TMP = COMToolStripMenuItem.ComboBox.SelectedIndex
+        Dim COM_Text_TMP As String = COMToolStripMenuItem.ComboBox.Text
         COMToolStripMenuItem.ComboBox.Items.Clear()
         GetSerialPortNames()
-        ' If the current text is not found in the refreshed list, the first entry is selected.
-        ' Otherwise the earlier index is restored.
-        If (-1 = COMToolStripMenuItem.ComboBox.FindString(COMToolStripMenuItem.ComboBox.Text)) Then
+        COM_SelectIndex_TMP = COMToolStripMenuItem.ComboBox.FindStringExact(COM_Text_TMP)
+        ' If the current port is not found in the refreshed list, the first entry is selected.
+        ' Otherwise the same port is selected again, wherever it now stands.
+        If (-1 = COM_SelectIndex_TMP) Then
             COMToolStripMenuItem.ComboBox.SelectedIndex = 0
 
         Else

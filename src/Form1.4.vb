@@ -125,7 +125,7 @@ Partial Public Class Form1
 
     Private Sub GroupBox2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles GroupBox2.Paint
 
-        e.Graphics.DrawString(GroupBox2.Text, GroupBox1.Font, Brushes.Black, 6, 0)
+        e.Graphics.DrawString(GroupBox2.Text, GroupBox2.Font, Brushes.Black, 6, 0)
 
         e.Graphics.DrawLine(Pens.Black, 1, 7, 8, 7)
 
@@ -160,6 +160,7 @@ Partial Public Class Form1
         x = e.RowBounds.Location.X + 10   '设置所画的行号的左上角坐标
         y = e.RowBounds.Location.Y + 5
         e.Graphics.DrawString(sLine.ToString(), DataGridView1.DefaultCellStyle.Font, brush, CSng(x), CSng(y))
+        brush.Dispose()
     End Sub
 
     Private Sub DataGridView2_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs)

@@ -57,16 +57,16 @@ Partial Public Class Form1
                             DataGridView1.Item("Column亚音频编码", rec).Value = CTCSSConfig(str)
                         End If
                         ' These lines hold the item index that IndexOf wrote, and the text is
-                        ' converted to an integer index. An index outside the list throws into the
-                        ' Catch, and the rest of this record's lines are then left unread.
-                        DataGridView1.Item("Column繁忙禁发", rec).Value = Column繁忙禁发.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("Column特殊亚音", rec).Value = Column特殊亚音.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("Column宽窄带", rec).Value = Column宽窄带.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("Column发射功率", rec).Value = Column发射功率.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("ColumnDTMF", rec).Value = ColumnDTMF.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("Column扫描添加", rec).Value = Column扫描添加.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("Column信道", rec).Value = Column信道.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("Column信令", rec).Value = Column信令.Items(srdTxt.ReadLine)
+                        ' converted to an integer index. The -1 written for a cell that was empty
+                        ' or not in the list gives an empty cell, so every line is read.
+                        DataGridView1.Item("Column繁忙禁发", rec).Value = Column繁忙禁发.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("Column特殊亚音", rec).Value = Column特殊亚音.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("Column宽窄带", rec).Value = Column宽窄带.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("Column发射功率", rec).Value = Column发射功率.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("ColumnDTMF", rec).Value = ColumnDTMF.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("Column扫描添加", rec).Value = Column扫描添加.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("Column信道", rec).Value = Column信道.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("Column信令", rec).Value = Column信令.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
                     Catch ex As Exception
                         ' Shown once for each failing channel; loading then goes on with the next
                         ' channel.
@@ -139,14 +139,14 @@ Partial Public Class Form1
                         Else
                             DataGridView1.Item("Column亚音频编码", rec).Value = CTCSSConfig(str)
                         End If
-                        DataGridView1.Item("Column繁忙禁发", rec).Value = Column繁忙禁发.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("Column特殊亚音", rec).Value = Column特殊亚音.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("Column宽窄带", rec).Value = Column宽窄带.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("Column发射功率", rec).Value = Column发射功率.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("ColumnDTMF", rec).Value = ColumnDTMF.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("Column扫描添加", rec).Value = Column扫描添加.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("Column信道", rec).Value = Column信道.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("Column信令", rec).Value = Column信令.Items(srdTxt.ReadLine)
+                        DataGridView1.Item("Column繁忙禁发", rec).Value = Column繁忙禁发.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("Column特殊亚音", rec).Value = Column特殊亚音.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("Column宽窄带", rec).Value = Column宽窄带.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("Column发射功率", rec).Value = Column发射功率.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("ColumnDTMF", rec).Value = ColumnDTMF.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("Column扫描添加", rec).Value = Column扫描添加.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("Column信道", rec).Value = Column信道.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("Column信令", rec).Value = Column信令.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
                     Catch ex As Exception
                         MsgBox("载入信道数据异常")
                     End Try
@@ -259,14 +259,14 @@ Partial Public Class Form1
                         Else
                             DataGridView1.Item("Column亚音频编码", rec).Value = CTCSSConfig(str)
                         End If
-                        DataGridView1.Item("Column繁忙禁发", rec).Value = Column繁忙禁发.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("Column特殊亚音", rec).Value = Column特殊亚音.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("Column宽窄带", rec).Value = Column宽窄带.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("Column发射功率", rec).Value = Column发射功率.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("ColumnDTMF", rec).Value = ColumnDTMF.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("Column扫描添加", rec).Value = Column扫描添加.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("Column信道", rec).Value = Column信道.Items(srdTxt.ReadLine)
-                        DataGridView1.Item("Column信令", rec).Value = Column信令.Items(srdTxt.ReadLine)
+                        DataGridView1.Item("Column繁忙禁发", rec).Value = Column繁忙禁发.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("Column特殊亚音", rec).Value = Column特殊亚音.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("Column宽窄带", rec).Value = Column宽窄带.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("Column发射功率", rec).Value = Column发射功率.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("ColumnDTMF", rec).Value = ColumnDTMF.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("Column扫描添加", rec).Value = Column扫描添加.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("Column信道", rec).Value = Column信道.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
+                        DataGridView1.Item("Column信令", rec).Value = Column信令.Items.Cast(Of Object).ElementAtOrDefault(srdTxt.ReadLine)
                     Catch ex As Exception
                         MsgBox("载入信道数据异常")
                     End Try

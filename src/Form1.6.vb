@@ -249,24 +249,25 @@ Partial Public Class Form1
                     F_None = True
                 End If
             End If
-            ' A channel counts as empty only when both frequency cells are blank.
+            ' A channel counts as empty only when both frequency cells are blank. On a filled channel
+            ' a blank frequency keeps the &HFF fill, which Channel_Freq reads back as blank.
             If F_None = True Then
                 For i = 0 To 15
                     Channel_Data_Byte(Temp * 16 + 16 + i) = &HFF
                 Next
             Else
-                Channel_Freq_Write(Temp * 16 + 16 + 0, CDbl(DataGridView1.Item("Column接收频率", Temp).Value)) '接收频率    
-                Channel_Freq_Write(Temp * 16 + 16 + 4, CDbl(DataGridView1.Item("Column发射频率", Temp).Value)) '发射频率
+                If DataGridView1.Item("Column接收频率", Temp).Value <> "" Then Channel_Freq_Write(Temp * 16 + 16 + 0, CDbl(DataGridView1.Item("Column接收频率", Temp).Value)) '接收频率    
+                If DataGridView1.Item("Column发射频率", Temp).Value <> "" Then Channel_Freq_Write(Temp * 16 + 16 + 4, CDbl(DataGridView1.Item("Column发射频率", Temp).Value)) '发射频率
                 CTCSS_DCS_Freq_Write(Temp * 16 + 16 + 8, DataGridView1.Item("Column亚音频解码", Temp).Value, "解码") '解码亚音频
                 CTCSS_DCS_Freq_Write(Temp * 16 + 16 + 10, DataGridView1.Item("Column亚音频编码", Temp).Value, "编码") '编码亚音频
                 ' Flags byte: bit 0 busy lockout, bit 1 special tone, bit 4 bandwidth, bits 5-6
                 ' power. The fields are added, not masked, so each index must stay within its own
-                ' bit width.
-                Channel_Data_Byte(Temp * 16 + 16 + 13) = CByte(Column繁忙禁发.Items.IndexOf(DataGridView1.Item("Column繁忙禁发", Temp).Value))
-                Channel_Data_Byte(Temp * 16 + 16 + 13) += (Column特殊亚音.Items.IndexOf(DataGridView1.Item("Column特殊亚音", Temp).Value)) << 1
-                Channel_Data_Byte(Temp * 16 + 16 + 13) += (Column宽窄带.Items.IndexOf(DataGridView1.Item("Column宽窄带", Temp).Value)) << 4
-                Channel_Data_Byte(Temp * 16 + 16 + 13) += (Column发射功率.Items.IndexOf(DataGridView1.Item("Column发射功率", Temp).Value)) << 5
-                Channel_Data_Byte(Temp * 16 + 16 + 14) = CByte(ColumnDTMF.Items.IndexOf(DataGridView1.Item("ColumnDTMF", Temp).Value))
+                ' bit width. An empty cell (index -1) counts as the first item.
+                Channel_Data_Byte(Temp * 16 + 16 + 13) = CByte(Math.Max(0, Column繁忙禁发.Items.IndexOf(DataGridView1.Item("Column繁忙禁发", Temp).Value)))
+                Channel_Data_Byte(Temp * 16 + 16 + 13) += Math.Max(0, Column特殊亚音.Items.IndexOf(DataGridView1.Item("Column特殊亚音", Temp).Value)) << 1
+                Channel_Data_Byte(Temp * 16 + 16 + 13) += Math.Max(0, Column宽窄带.Items.IndexOf(DataGridView1.Item("Column宽窄带", Temp).Value)) << 4
+                Channel_Data_Byte(Temp * 16 + 16 + 13) += Math.Max(0, Column发射功率.Items.IndexOf(DataGridView1.Item("Column发射功率", Temp).Value)) << 5
+                Channel_Data_Byte(Temp * 16 + 16 + 14) = CByte(Math.Max(0, ColumnDTMF.Items.IndexOf(DataGridView1.Item("ColumnDTMF", Temp).Value)))
                 Channel_Data_Byte(Temp * 16 + 16 + 15) = &HFF
                 If Column扫描添加.Items.IndexOf(DataGridView1.Item("Column扫描添加", Temp).Value) <> 0 Then  '扫描删除
                     ' 382 must match the value Channel_Data_Read passes to CHStatus_Read.

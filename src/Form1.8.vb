@@ -102,23 +102,23 @@ Partial Public Class Form1
                 End If
 
                 If DataGridView1.CurrentCell.ColumnIndex = 2 Then
-                    If Column亚音频解码.Items.Contains(e.FormattedValue) = False Then
+                    If Column亚音频解码.Items.Contains(F_ComboboxValue) = False Then
                         Column亚音频解码.Items.Add(F_ComboboxValue) '//没有则添加
                         ' The cell gets the normalised text, so the combo cell holds an item that
                         ' is in its list.
                         DataGridView1.Item("Column亚音频解码", .RowIndex).Value = F_ComboboxValue '//同时显示此数值
                         ' The other column gets the same item so both tone lists offer the same
                         ' values.
-                        If Column亚音频编码.Items.Contains(e.FormattedValue) = False Then
+                        If Column亚音频编码.Items.Contains(F_ComboboxValue) = False Then
                             Column亚音频编码.Items.Add(F_ComboboxValue) '//没有则添加
                         End If
                     End If
                 End If
                 If DataGridView1.CurrentCell.ColumnIndex = 3 Then
-                    If Column亚音频编码.Items.Contains(e.FormattedValue) = False Then
+                    If Column亚音频编码.Items.Contains(F_ComboboxValue) = False Then
                         Column亚音频编码.Items.Add(F_ComboboxValue) '//没有则添加
                         DataGridView1.Item("Column亚音频编码", .RowIndex).Value = F_ComboboxValue '//同时显示此数值
-                        If Column亚音频解码.Items.Contains(e.FormattedValue) = False Then
+                        If Column亚音频解码.Items.Contains(F_ComboboxValue) = False Then
                             Column亚音频解码.Items.Add(F_ComboboxValue) '//没有则添加
                         End If
                     End If

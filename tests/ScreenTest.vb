@@ -64,13 +64,14 @@ Public Class ScreenTest
         Return String.Join("|", S)
     End Function
 
-    ''' <summary>Fills three channels and changes options away from their defaults.</summary>
+    ''' <summary>Fills three channels and a fourth's TX alone, and changes options away from their defaults.</summary>
     Private Shared Sub FillSome()
         Type(0, 0, "446.00625")
         Type(1, 0, "435.0125")
         Type(1, 2, "88.5")
         Type(1, 3, "D023N")
         Type(4, 4, "3")
+        Type(2, 1, "446")
         With Main
             .DataGridView1(9, 1).Value = .Column发射功率.Items(0)
             .DataGridView1(14, 4).Value = .Column宽窄带.Items(0)

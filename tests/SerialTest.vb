@@ -228,6 +228,15 @@ Public Class SerialTest
             Assert.NotNull(M)
             AssertAt(M, 16, P.Item3)
         Next
+
+        ' A channel with one frequency blank is written with that one erased, its empty options as item 0.
+        Run(Sub()
+                Main.DataGridView1.Item("Column发射频率", 0).Value = ""
+                ScreenTest.Type(2, 1, "446")
+            End Sub)
+        M = Session(Sub() Main.ToolStripButton4.PerformClick())
+        AssertAt(M, 16, "00 25 43 46 FF FF FF FF")
+        AssertAt(M, 16 + 16 * 2, "FF FF FF FF 00 00 60 44 FF FF FF FF FF 00 00 FF")
     End Sub
 
     <Fact>
@@ -277,8 +286,8 @@ Public Class SerialTest
         Session(Read, "123456")
         Assert.Equal("446.00625", Cell("Column接收频率", 0))
         Renew()
-        Run(Sub() Main.TextBox_万能密码.Text = "888888")
-        Session(Read, "888888")
+        Run(Sub() Main.TextBox_万能密码.Text = "88888888")
+        Session(Read, "88888888")
         Assert.Equal(1, Prompts)
         Assert.Equal("446.00625", Cell("Column接收频率", 0))
 
@@ -313,6 +322,16 @@ Public Class SerialTest
         Session(Read)
         Assert.Equal({"对讲机没有应答,请检查连接线、端口和对讲机!!!"}, Messages)
         Assert.False(Run(Function() My.Forms.读频提示框.Visible))
+
+        ' A port that appears ahead of the chosen one in the list leaves the choice as it is.
+        Process.Start("ln", $"-s {Port} /dev/ttyUSB1").WaitForExit()
+        Try
+            ChoosePort(Nothing)
+            Assert.Equal(0, Run(Function() Main.COMToolStripMenuItem.ComboBox.Items.IndexOf("/dev/ttyUSB1")))
+            Assert.Equal(Port, Run(Function() Main.SerialPort1.PortName))
+        Finally
+            File.Delete("/dev/ttyUSB1")
+        End Try
 
         StopRadio()
         Messages.Clear()
