@@ -47,9 +47,7 @@ Partial Public Class Form1
         End Try
         F_Freq = True
         Dim wf As Integer
-        Dim n5 As Integer
         Dim n625 As Integer
-        Dim valuer As Integer
         Dim value5 As Integer
         Dim value25 As Integer
 
@@ -390,14 +388,7 @@ Partial Public Class Form1
     Private Sub DataGridView1_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles DataGridView1.EditingControlShowing
         If Me.DataGridView1.CurrentCell.ColumnIndex = DataGridView1.Item("Column接收频率", 0).ColumnIndex Or Me.DataGridView1.CurrentCell.ColumnIndex = DataGridView1.Item("Column发射频率", 0).ColumnIndex Then
 
-            Dim c As DataGridViewTextBoxEditingControl
-            Dim c1 As DataGridViewTextBoxEditingControl
-
-            c = New DataGridViewTextBoxEditingControl
-
-            c1 = e.Control
-
-            c = e.Control
+            Dim c As DataGridViewTextBoxEditingControl = e.Control
 
             RemoveHandler c.KeyPress, AddressOf Cells_KeyPress
             AddHandler c.KeyPress, AddressOf Cells_KeyPress
@@ -408,18 +399,9 @@ Partial Public Class Form1
             ' five characters.
             c.DropDownStyle = ComboBoxStyle.DropDown
             c.MaxLength = 5
-            Dim c2 As DataGridViewComboBoxEditingControl
 
-            Dim c22 As DataGridViewComboBoxEditingControl
-
-            c2 = New DataGridViewComboBoxEditingControl
-
-            c22 = e.Control
-
-            c2 = e.Control
-
-            RemoveHandler c2.KeyPress, AddressOf Cells_KeyPress
-            AddHandler c2.KeyPress, AddressOf Cells_KeyPress
+            RemoveHandler c.KeyPress, AddressOf Cells_KeyPress
+            AddHandler c.KeyPress, AddressOf Cells_KeyPress
         End If
 
 
@@ -513,16 +495,7 @@ Partial Public Class Form1
     '''''''''''DataGridView2''''''''''''''
     Private Sub DataGridView2_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs)
 
-        Dim c22 As DataGridViewTextBoxEditingControl
-
-        Dim c As DataGridViewTextBoxEditingControl
-
-        c = New DataGridViewTextBoxEditingControl
-
-        c22 = e.Control
-
-        c = e.Control
-
+        Dim c As DataGridViewTextBoxEditingControl = e.Control
 
         AddHandler c.KeyPress, AddressOf Cells11_KeyPress
 
@@ -570,10 +543,8 @@ Partial Public Class Form1
 
     Private Sub DataGridView2_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
         Dim rowindex As Integer
-        Dim colindex As Integer
         Dim Ftype As String
         rowindex = Me.DataGridView2.CurrentCell.RowIndex
-        colindex = Me.DataGridView2.CurrentCell.ColumnIndex
         Ftype = DataGridView2.Item("Column别名", rowindex).Value
         ' In Visual Basic "" = Nothing is True, so a null alias also clears the DTMF code.
         If "" = Ftype Then

@@ -224,7 +224,6 @@ Partial Public Class Form1
             ' Any File_Name other than the four keywords is a user file path with the ChMsg
             ' layout.
             Dim srdTxt As StreamReader = New StreamReader(File_Name)
-            rec = 0
             For rec = 0 To CHANNELNUMBEL - 1
                 DataGridView1.Item("Column接收频率", rec).Value = srdTxt.ReadLine
                 DataGridView1.Item("Column发射频率", rec).Value = srdTxt.ReadLine

@@ -4,13 +4,10 @@ Partial Public Class Form1
     Private Sub ComboBox机型_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox机型.SelectedIndexChanged
         Dim DialogMsg As String
         Dim MsgResult As MsgBoxResult
-        Dim FreqIndex2 As Integer
-        Dim FreqIndex As Integer
         Dim FreqHigh As Integer
         Dim FreqLow As Integer
-        Dim i, ii As Integer
+        Dim i As Integer
 
-        FreqIndex2 = ComboBox机型.SelectedIndex
         ' Text must be at least 7 characters, with the low edge in 0-2 and the high edge in 4-6,
         ' or Substring throws. This runs before the F_Init check. "400-470" gives FreqLow 40000000
         ' and FreqHigh 47000000.

@@ -231,10 +231,7 @@ Partial Public Class Form1
     Public Sub Channel_Data_Write()
         Dim Temp As Integer
         Dim AddressTemp As Int32
-        Dim AddressTemp1 As New UInteger
-        Dim STR(16) As Byte
-        Dim i As Integer, k As Integer
-        AddressTemp = 0 : AddressTemp1 = 0
+        Dim i As Integer
         ' Fills 20481 bytes (0..20480) with &HFF. Every byte not written below stays &HFF, so the
         ' buffer must be at least that long.
         For AddressTemp = 0 To 20480
@@ -351,13 +348,6 @@ Partial Public Class Form1
     '*********************************************************************************************************
     Public Sub Channel_Data_Read()
         Dim Temp As Integer
-        Dim AddressTemp As Integer
-        Dim AddressTemp1 As New UInteger
-        Dim STR(16) As Byte
-
-        Dim i As Integer
-
-        AddressTemp = 0 : AddressTemp1 = 0
 
         For Temp = 0 To CHANNELNUMBEL - 1 '信道数据
 
