@@ -56,7 +56,7 @@ Partial Public Class Form1
         n625 = value Mod 625
         ' MaxFreq and MinFreq are compared against value in the same 10 Hz units. The range is
         ' checked on the typed value, before it is snapped to a step.
-        If (CType(MaxFreq, Double) >= CType(value, Double)) And (CType(value, Double) >= CType(MinFreq, Double)) Then
+        If (MaxFreq >= value) And (value >= MinFreq) Then
         Else
             Select Case Language
                 Case "en"
@@ -75,7 +75,7 @@ Partial Public Class Form1
         Dim MAXN625 As Integer
         ' Assigning the Double quotient to an Integer rounds it to the nearest whole step (ties to
         ' even), so value25 is the nearest multiple of 625 units.
-        MAXN625 = CType(value / 625, Double)
+        MAXN625 = value / 625
         If (n625 > 625 * 2) Then
             MAXN625 = MAXN625 + 1
         End If
@@ -83,7 +83,7 @@ Partial Public Class Form1
         value25 = MAXN625 * 625
 
         Dim MAXN5 As Integer
-        MAXN5 = CType(value / 500, Double)
+        MAXN5 = value / 500
         If (wf > 500 * 2) Then
             MAXN5 = MAXN5 + 1
         End If
@@ -592,7 +592,7 @@ Partial Public Class Form1
         ' The PortName setter throws on an invalid name such as an empty string; COM1 is used
         ' then.
         Try
-            SerialPort1.PortName = COMToolStripMenuItem.ComboBox.Text.ToString
+            SerialPort1.PortName = COMToolStripMenuItem.ComboBox.Text
         Catch ex As Exception
             SerialPort1.PortName = "COM1"
         End Try

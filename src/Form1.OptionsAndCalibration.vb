@@ -11,8 +11,8 @@ Partial Public Class Form1
         ' Text must be at least 7 characters, with the low edge in 0-2 and the high edge in 4-6,
         ' or Substring throws. This runs before the F_Init check. "400-470" gives FreqLow 40000000
         ' and FreqHigh 47000000.
-        FreqHigh = CInt(ComboBox机型.Text.ToString.Substring(4, 3) * 100000)
-        FreqLow = CInt(ComboBox机型.Text.ToString.Substring(0, 3) * 100000)
+        FreqHigh = CInt(ComboBox机型.Text.Substring(4, 3) * 100000)
+        FreqLow = CInt(ComboBox机型.Text.Substring(0, 3) * 100000)
 
         If publicva.F_Init = False Then Exit Sub
         ' Choosing the band already in use keeps the channel data.
@@ -95,7 +95,7 @@ Partial Public Class Form1
                         Exit Sub
                     End If
                     ' One decimal, so 67 becomes "67.0" and 100 becomes "100.0".
-                    F_ComboboxValue = String.Format("{0:###.0}", CDbl(f_CellValue)) '//整理显示为小数点后一位
+                    F_ComboboxValue = String.Format("{0:###.0}", f_CellValue) '//整理显示为小数点后一位
                 End If
 
                 If DataGridView1.CurrentCell.ColumnIndex = 2 Then

@@ -159,7 +159,7 @@ Partial Public Class Form1
         ' scrolling. A row whose top-left is at (0, 100) gets its number at (10, 105).
         x = e.RowBounds.Location.X + 10   '设置所画的行号的左上角坐标
         y = e.RowBounds.Location.Y + 5
-        e.Graphics.DrawString(sLine.ToString(), DataGridView1.DefaultCellStyle.Font, brush, CSng(x), CSng(y))
+        e.Graphics.DrawString(sLine.ToString(), DataGridView1.DefaultCellStyle.Font, brush, x, y)
         brush.Dispose()
     End Sub
 
@@ -173,7 +173,7 @@ Partial Public Class Form1
         sLine = e.RowIndex + 1  '设置要输出的行号
         x = e.RowBounds.Location.X + 10   '设置所画的行号的左上角坐标
         y = e.RowBounds.Location.Y + 5
-        e.Graphics.DrawString(sLine.ToString(), DataGridView2.DefaultCellStyle.Font, brush, CSng(x), CSng(y))
+        e.Graphics.DrawString(sLine.ToString(), DataGridView2.DefaultCellStyle.Font, brush, x, y)
     End Sub
 
 
@@ -187,7 +187,7 @@ Partial Public Class Form1
         sLine = e.RowIndex + 1  '设置要输出的行号
         x = e.RowBounds.Location.X + 10   '设置所画的行号的左上角坐标
         y = e.RowBounds.Location.Y + 5
-        e.Graphics.DrawString(sLine.ToString(), DataGridView3.DefaultCellStyle.Font, brush, CSng(x), CSng(y))
+        e.Graphics.DrawString(sLine.ToString(), DataGridView3.DefaultCellStyle.Font, brush, x, y)
     End Sub
 
     Private Sub GroupBox18_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)

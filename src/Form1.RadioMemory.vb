@@ -54,7 +54,7 @@ Partial Public Class Form1
             Try
                 CType(object_x, ComboBox).SelectedIndex = CByte((Channel_Data_Byte(address) And AndBit) >> RightNo_Not And AllBit)
             Catch ex As Exception
-                MsgBox(CType(object_x, ComboBox).Name.ToString & " 溢出出错值: " & CByte((Channel_Data_Byte(address) And AndBit) >> RightNo_Not And AllBit).ToString)
+                MsgBox(CType(object_x, ComboBox).Name & " 溢出出错值: " & CByte((Channel_Data_Byte(address) And AndBit) >> RightNo_Not And AllBit).ToString)
                 CType(object_x, ComboBox).SelectedIndex = 0
             End Try
         ElseIf TypeOf (object_x) Is CheckBox Then
@@ -67,16 +67,16 @@ Partial Public Class Form1
                     CType(object_x, CheckBox).Checked = CBool(Channel_Data_Byte(address) And AndBit)
                 End If
             Catch ex As Exception
-                MsgBox(CType(object_x, CheckBox).Name.ToString & " 溢出出错值: " & CByte(Channel_Data_Byte(address) And AndBit).ToString)
+                MsgBox(CType(object_x, CheckBox).Name & " 溢出出错值: " & CByte(Channel_Data_Byte(address) And AndBit).ToString)
                 CType(object_x, CheckBox).Checked = False
             End Try
         ElseIf TypeOf (object_x) Is NumericUpDown Then
             Try
                 ' The whole byte is used and the mask is ignored. A value outside the control's
                 ' Minimum/Maximum is reported and replaced by 0.
-                CType(object_x, NumericUpDown).Value = CInt(Channel_Data_Byte(address))
+                CType(object_x, NumericUpDown).Value = Channel_Data_Byte(address)
             Catch ex As Exception
-                MsgBox(CType(object_x, NumericUpDown).Name.ToString & " 溢出出错值: " & Channel_Data_Byte(address).ToString)
+                MsgBox(CType(object_x, NumericUpDown).Name & " 溢出出错值: " & Channel_Data_Byte(address).ToString)
                 CType(object_x, NumericUpDown).Value = 0
             End Try
         End If
@@ -94,7 +94,7 @@ Partial Public Class Form1
                 ' neighbouring bits.
                 Channel_Data_Byte(address) = Channel_Data_Byte(address) Or CType(object_x, ComboBox).SelectedIndex << (RightNo_Not And AllBit)
             Catch ex As Exception
-                MsgBox(CType(object_x, ComboBox).Name.ToString & " 溢出出错值: " & CByte((Channel_Data_Byte(address) And AndBit) >> RightNo_Not).ToString)
+                MsgBox(CType(object_x, ComboBox).Name & " 溢出出错值: " & CByte((Channel_Data_Byte(address) And AndBit) >> RightNo_Not).ToString)
             End Try
         ElseIf TypeOf (object_x) Is CheckBox Then
             Try
@@ -113,7 +113,7 @@ Partial Public Class Form1
                     End If
                 End If
             Catch ex As Exception
-                MsgBox(CType(object_x, CheckBox).Name.ToString & " 溢出出错值: " & CByte(Channel_Data_Byte(address) And AndBit).ToString)
+                MsgBox(CType(object_x, CheckBox).Name & " 溢出出错值: " & CByte(Channel_Data_Byte(address) And AndBit).ToString)
             End Try
         ElseIf TypeOf (object_x) Is NumericUpDown Then
             Try
@@ -121,7 +121,7 @@ Partial Public Class Form1
                 ' unchanged.
                 Channel_Data_Byte(address) = CByte(CType(object_x, NumericUpDown).Value)
             Catch ex As Exception
-                MsgBox(CType(object_x, NumericUpDown).Name.ToString & " 溢出出错值: " & Channel_Data_Byte(address).ToString)
+                MsgBox(CType(object_x, NumericUpDown).Name & " 溢出出错值: " & Channel_Data_Byte(address).ToString)
             End Try
         End If
     End Sub

@@ -78,7 +78,7 @@ Public Class 写频提示框
         Dim a As UInteger
         ' Integer percent, e.g. index 5 of sum 20 gives 25; a zero sum throws.
         a = CLng(Rw_EEPROM_Add_Length_ListIndex) * 100 \ Rw_EEPROM_Add_Length_ListSum
-        If CLng(a) > 100 Then
+        If a > 100 Then
             a = 100
         End If
         ProgressBar写频.Value = a

@@ -64,7 +64,7 @@ Public Class 读频提示框
         Dim a As UInteger
         ' Integer percent capped at 100, as in the write dialog; a zero sum throws.
         a = CLng(Rw_EEPROM_Add_Length_ListIndex) * 100 \ Rw_EEPROM_Add_Length_ListSum
-        If CLng(a) > 100 Then
+        If a > 100 Then
             a = 100
         End If
         ProgressBar读频.Value = a
