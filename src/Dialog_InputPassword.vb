@@ -36,7 +36,7 @@ Public Class Dialog_InputPassword
 
         ' The master password matches by plain text compare.
         If ((Form1.JudgeArrayDataIsSame(B1, ReceivedDataBuf) Or Form1.JudgeArrayDataIsSame(A1, ReceivedDataBuf)) Or (str = Form1.TextBox_万能密码.Text)) Then
-            MSCommTimeOut = 200
+            MSCommTimeOut = C_MSCommTimeOut_Frame
             MSCommStatus = 4
 
             Select Case MscommCom

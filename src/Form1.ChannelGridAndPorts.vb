@@ -436,7 +436,7 @@ Partial Public Class Form1
 
                     txt1 = sender
 
-                    If e.KeyChar = Microsoft.VisualBasic.ChrW(8) Then
+                    If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Back) Then
 
                         e.Handled = False
                     Else

@@ -622,7 +622,7 @@ Partial Public Class Form1
             Return False
         End If
         F_MSCommStop = False
-        MSCommTimeOut = 80
+        MSCommTimeOut = C_MSCommTimeOut_Tx_Connect
         MSCommReconnectionCount = 0
         ChangeCOM_Count = 0
         MSCommStatus = 0

@@ -250,27 +250,26 @@ Partial Public Class Form1
             ' a blank frequency keeps the &HFF fill, which Channel_Freq reads back as blank.
             If F_None = True Then
                 For i = 0 To 15
-                    Channel_Data_Byte(Temp * 16 + 16 + i) = &HFF
+                    Channel_Data_Byte(Temp * 16 + C_CHAddress + i) = &HFF
                 Next
             Else
-                If DataGridView1.Item("Column接收频率", Temp).Value <> "" Then Channel_Freq_Write(Temp * 16 + 16 + 0, CDbl(DataGridView1.Item("Column接收频率", Temp).Value)) '接收频率    
-                If DataGridView1.Item("Column发射频率", Temp).Value <> "" Then Channel_Freq_Write(Temp * 16 + 16 + 4, CDbl(DataGridView1.Item("Column发射频率", Temp).Value)) '发射频率
-                CTCSS_DCS_Freq_Write(Temp * 16 + 16 + 8, DataGridView1.Item("Column亚音频解码", Temp).Value, "解码") '解码亚音频
-                CTCSS_DCS_Freq_Write(Temp * 16 + 16 + 10, DataGridView1.Item("Column亚音频编码", Temp).Value, "编码") '编码亚音频
+                If DataGridView1.Item("Column接收频率", Temp).Value <> "" Then Channel_Freq_Write(Temp * 16 + C_CHAddress + 0, CDbl(DataGridView1.Item("Column接收频率", Temp).Value)) '接收频率    
+                If DataGridView1.Item("Column发射频率", Temp).Value <> "" Then Channel_Freq_Write(Temp * 16 + C_CHAddress + 4, CDbl(DataGridView1.Item("Column发射频率", Temp).Value)) '发射频率
+                CTCSS_DCS_Freq_Write(Temp * 16 + C_CHAddress + 8, DataGridView1.Item("Column亚音频解码", Temp).Value, "解码") '解码亚音频
+                CTCSS_DCS_Freq_Write(Temp * 16 + C_CHAddress + 10, DataGridView1.Item("Column亚音频编码", Temp).Value, "编码") '编码亚音频
                 ' Flags byte: bit 0 busy lockout, bit 1 special tone, bit 4 bandwidth, bits 5-6
                 ' power. The fields are added, not masked, so each index must stay within its own
                 ' bit width. An empty cell (index -1) counts as the first item.
-                Channel_Data_Byte(Temp * 16 + 16 + 13) = CByte(Math.Max(0, Column繁忙禁发.Items.IndexOf(DataGridView1.Item("Column繁忙禁发", Temp).Value)))
-                Channel_Data_Byte(Temp * 16 + 16 + 13) += Math.Max(0, Column特殊亚音.Items.IndexOf(DataGridView1.Item("Column特殊亚音", Temp).Value)) << 1
-                Channel_Data_Byte(Temp * 16 + 16 + 13) += Math.Max(0, Column宽窄带.Items.IndexOf(DataGridView1.Item("Column宽窄带", Temp).Value)) << 4
-                Channel_Data_Byte(Temp * 16 + 16 + 13) += Math.Max(0, Column发射功率.Items.IndexOf(DataGridView1.Item("Column发射功率", Temp).Value)) << 5
-                Channel_Data_Byte(Temp * 16 + 16 + 14) = CByte(Math.Max(0, ColumnDTMF.Items.IndexOf(DataGridView1.Item("ColumnDTMF", Temp).Value)))
-                Channel_Data_Byte(Temp * 16 + 16 + 15) = &HFF
+                Channel_Data_Byte(Temp * 16 + C_CHAddress + 13) = CByte(Math.Max(0, Column繁忙禁发.Items.IndexOf(DataGridView1.Item("Column繁忙禁发", Temp).Value)))
+                Channel_Data_Byte(Temp * 16 + C_CHAddress + 13) += Math.Max(0, Column特殊亚音.Items.IndexOf(DataGridView1.Item("Column特殊亚音", Temp).Value)) << 1
+                Channel_Data_Byte(Temp * 16 + C_CHAddress + 13) += Math.Max(0, Column宽窄带.Items.IndexOf(DataGridView1.Item("Column宽窄带", Temp).Value)) << 4
+                Channel_Data_Byte(Temp * 16 + C_CHAddress + 13) += Math.Max(0, Column发射功率.Items.IndexOf(DataGridView1.Item("Column发射功率", Temp).Value)) << 5
+                Channel_Data_Byte(Temp * 16 + C_CHAddress + 14) = CByte(Math.Max(0, ColumnDTMF.Items.IndexOf(DataGridView1.Item("ColumnDTMF", Temp).Value)))
+                Channel_Data_Byte(Temp * 16 + C_CHAddress + 15) = &HFF
                 If Column扫描添加.Items.IndexOf(DataGridView1.Item("Column扫描添加", Temp).Value) <> 0 Then  '扫描删除
-                    ' 382 must match the value Channel_Data_Read passes to CHStatus_Read.
-                    CHStatus_Write(Temp, "添加", 382)
+                    CHStatus_Write(Temp, "添加", C_CHSaveTabAddress)
                 Else
-                    CHStatus_Write(Temp, "删除", 382)
+                    CHStatus_Write(Temp, "删除", C_CHSaveTabAddress)
                 End If
             End If
         Next
@@ -351,8 +350,8 @@ Partial Public Class Form1
 
         For Temp = 0 To CHANNELNUMBEL - 1 '信道数据
 
-            DataGridView1.Item("Column接收频率", Temp).Value = Channel_Freq(Temp * 16 + 16 + 0) '接收频率    
-            DataGridView1.Item("Column发射频率", Temp).Value = Channel_Freq(Temp * 16 + 16 + 4) '发射频率
+            DataGridView1.Item("Column接收频率", Temp).Value = Channel_Freq(Temp * 16 + C_CHAddress + 0) '接收频率    
+            DataGridView1.Item("Column发射频率", Temp).Value = Channel_Freq(Temp * 16 + C_CHAddress + 4) '发射频率
             ' The channel column is filled from the RX frequency before the empty-channel check.
             DataGridView1.Item("Column信道", Temp).Value = Column信道.Items(CInt(get_FreqNo(CDbl(DataGridView1.Item("Column接收频率", Temp).Value))))
 
@@ -369,16 +368,16 @@ Partial Public Class Form1
                 ' Any failure decoding a channel clears the whole row through Channel_Nop rather
                 ' than stopping the read.
                 Try
-                    DataGridView1.Item("Column亚音频解码", Temp).Value = CTCSSConfig(CTCSS_DCS_Freq(Temp * 16 + 16 + 8, "解码")) '解码亚音频
-                    DataGridView1.Item("Column亚音频编码", Temp).Value = CTCSSConfig(CTCSS_DCS_Freq(Temp * 16 + 16 + 10, "编码")) '编码亚音频
+                    DataGridView1.Item("Column亚音频解码", Temp).Value = CTCSSConfig(CTCSS_DCS_Freq(Temp * 16 + C_CHAddress + 8, "解码")) '解码亚音频
+                    DataGridView1.Item("Column亚音频编码", Temp).Value = CTCSSConfig(CTCSS_DCS_Freq(Temp * 16 + C_CHAddress + 10, "编码")) '编码亚音频
                     ' The signalling column follows the decode tone, not the encode tone.
                     DataGridView1.Item("Column信令", Temp).Value = Column信令.Items(CInt(get_ToneNo(DataGridView1.Item("Column亚音频解码", Temp).Value))) '信令
-                    DataGridView1.Item("Column繁忙禁发", Temp).Value = Column繁忙禁发.Items(Channel_Data_Byte(Temp * 16 + 16 + 13) And Bit0)
-                    DataGridView1.Item("Column特殊亚音", Temp).Value = Column特殊亚音.Items((Channel_Data_Byte(Temp * 16 + 16 + 13) And Bit1) >> 1)
-                    DataGridView1.Item("Column宽窄带", Temp).Value = Column宽窄带.Items((Channel_Data_Byte(Temp * 16 + 16 + 13) And Bit4) >> 4)
-                    DataGridView1.Item("Column发射功率", Temp).Value = Column发射功率.Items((Channel_Data_Byte(Temp * 16 + 16 + 13) And (Bit5 Or Bit6)) >> 5)
-                    DataGridView1.Item("ColumnDTMF", Temp).Value = ColumnDTMF.Items(Channel_Data_Byte(Temp * 16 + 16 + 14) And Bit0)
-                    If CHStatus_Read(Temp, 382) Then  '扫描删除
+                    DataGridView1.Item("Column繁忙禁发", Temp).Value = Column繁忙禁发.Items(Channel_Data_Byte(Temp * 16 + C_CHAddress + 13) And Bit0)
+                    DataGridView1.Item("Column特殊亚音", Temp).Value = Column特殊亚音.Items((Channel_Data_Byte(Temp * 16 + C_CHAddress + 13) And Bit1) >> 1)
+                    DataGridView1.Item("Column宽窄带", Temp).Value = Column宽窄带.Items((Channel_Data_Byte(Temp * 16 + C_CHAddress + 13) And Bit4) >> 4)
+                    DataGridView1.Item("Column发射功率", Temp).Value = Column发射功率.Items((Channel_Data_Byte(Temp * 16 + C_CHAddress + 13) And (Bit5 Or Bit6)) >> 5)
+                    DataGridView1.Item("ColumnDTMF", Temp).Value = ColumnDTMF.Items(Channel_Data_Byte(Temp * 16 + C_CHAddress + 14) And Bit0)
+                    If CHStatus_Read(Temp, C_CHSaveTabAddress) Then  '扫描删除
                         DataGridView1.Item("Column扫描添加", Temp).Value = Column扫描添加.Items(1)  '删除
                     Else
                         DataGridView1.Item("Column扫描添加", Temp).Value = Column扫描添加.Items(0) '添加

@@ -44,7 +44,7 @@ Module publicva
     ''' A VB array bound is the last index, so this holds &amp;H8001 bytes, one more than
     ''' C_EEPROM_SUM.
     ''' </summary>
-    Public Channel_Data_Byte(&H8000) As Byte
+    Public Channel_Data_Byte(C_EEPROM_SUM) As Byte
 #End Region
 #Region "报警设置"
     Public TX_Alert_Time() As Byte = {3, 5, 10, 20, 30, 60, 120, 240, &HFF}
