@@ -353,18 +353,18 @@ Partial Public Class Form1
 
 
             Case 5
-                Dim freqname As Integer
+                Dim toneindex As Integer
 
                 ' Column信令 item 0, and a value not in the list (index -1, e.g. a blank cell), copy
                 ' their text to both tone columns. Items 1 to 38 map to CTCSSTBL(0) to CTCSSTBL(37).
                 ' Later items are also copied as text into both tone columns.
-                freqname = Column信令.Items.IndexOf(DataGridView1.Item("Column信令", rowindex).Value)
-                If (freqname <= 0) Then
+                toneindex = Column信令.Items.IndexOf(DataGridView1.Item("Column信令", rowindex).Value)
+                If (toneindex <= 0) Then
                     DataGridView1.Item("Column亚音频编码", rowindex).Value = DataGridView1.Item("Column信令", rowindex).Value
                     DataGridView1.Item("Column亚音频解码", rowindex).Value = DataGridView1.Item("Column信令", rowindex).Value
-                ElseIf (freqname < 39) Then
-                    DataGridView1.Item("Column亚音频编码", rowindex).Value = String.Format("{0:###.0}", CTCSSTBL(freqname - 1))
-                    DataGridView1.Item("Column亚音频解码", rowindex).Value = String.Format("{0:###.0}", CTCSSTBL(freqname - 1))
+                ElseIf (toneindex < 39) Then
+                    DataGridView1.Item("Column亚音频编码", rowindex).Value = String.Format("{0:###.0}", CTCSSTBL(toneindex - 1))
+                    DataGridView1.Item("Column亚音频解码", rowindex).Value = String.Format("{0:###.0}", CTCSSTBL(toneindex - 1))
                 Else
                     DataGridView1.Item("Column亚音频编码", rowindex).Value = DataGridView1.Item("Column信令", rowindex).Value
                     DataGridView1.Item("Column亚音频解码", rowindex).Value = DataGridView1.Item("Column信令", rowindex).Value
@@ -374,12 +374,12 @@ Partial Public Class Form1
     End Sub
 
     Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
-        Dim filetmp As Integer
-        filetmp = DataGridView1.CurrentCell.RowIndex
+        Dim rowindex As Integer
+        rowindex = DataGridView1.CurrentCell.RowIndex
 
-        If DataGridView1.Item("Column信道", filetmp).Value = Nothing Then
+        If DataGridView1.Item("Column信道", rowindex).Value = Nothing Then
             ' A row with no channel chosen sends the user to the channel column first.
-            DataGridView1.CurrentCell = DataGridView1.Rows.Item(filetmp).Cells(4)
+            DataGridView1.CurrentCell = DataGridView1.Rows.Item(rowindex).Cells(4)
             DataGridView1.BeginEdit(True)
         End If
 
@@ -497,11 +497,11 @@ Partial Public Class Form1
 
         Dim c As DataGridViewTextBoxEditingControl = e.Control
 
-        AddHandler c.KeyPress, AddressOf Cells11_KeyPress
+        AddHandler c.KeyPress, AddressOf DataGridView2Cells_KeyPress
 
     End Sub
 
-    Private Sub Cells11_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub DataGridView2Cells_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If Me.DataGridView2.CurrentCell.ColumnIndex = 1 Then
             ' DTMF codes take 0-9, * , # and A-D. Lower-case a-d are converted to upper case.
             If Char.IsDigit(e.KeyChar) Or e.KeyChar = "#" Or e.KeyChar = "*" Or e.KeyChar = "A" Or e.KeyChar = "B" Or e.KeyChar = "C" Or e.KeyChar = "D" Or e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Back) Or e.KeyChar = "a" Or e.KeyChar = "b" Or e.KeyChar = "c" Or e.KeyChar = "d" Then
@@ -522,20 +522,20 @@ Partial Public Class Form1
         End If
     End Sub
     Private Sub DataGridView2_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
-        Dim filetmp As Integer
+        Dim rowindex As Integer
 
-        filetmp = DataGridView2.CurrentCell.RowIndex
+        rowindex = DataGridView2.CurrentCell.RowIndex
 
 
         Try
             ' A null alias makes ToString throw, and the Catch treats it the same as an empty
             ' alias.
-            If "" = DataGridView2.Item("Column别名", filetmp).Value.ToString Then
-                DataGridView2.CurrentCell = DataGridView2.Rows.Item(filetmp).Cells(0)
+            If "" = DataGridView2.Item("Column别名", rowindex).Value.ToString Then
+                DataGridView2.CurrentCell = DataGridView2.Rows.Item(rowindex).Cells(0)
                 DataGridView2.BeginEdit(True)
             End If
         Catch ex As Exception
-            DataGridView2.CurrentCell = DataGridView2.Rows.Item(filetmp).Cells(0)
+            DataGridView2.CurrentCell = DataGridView2.Rows.Item(rowindex).Cells(0)
             DataGridView2.BeginEdit(True)
         End Try
 

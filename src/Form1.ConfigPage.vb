@@ -380,20 +380,20 @@ Partial Public Class Form1
         ' Swaps the current row with the one above, then moves the selection with it, so repeated
         ' clicks keep moving the same function.
         Dim RowIndex As Integer = 0
-        Dim Typename_temp, Typename As String
-        Dim ChanNO_temp, ChanNO As Integer
-        ChanNO = 0
+        Dim FuncName_temp, FuncName As String
+        Dim FuncIndex_temp, FuncIndex As Integer
+        FuncIndex = 0
         Try
             RowIndex = DataGridView3.CurrentCell.RowIndex
-            Typename = DataGridView3.Item("Column_别名", RowIndex).Value
-            ChanNO = DataGridView3.Item("Column_索引号", RowIndex).Value
+            FuncName = DataGridView3.Item("Column_别名", RowIndex).Value
+            FuncIndex = DataGridView3.Item("Column_索引号", RowIndex).Value
             If (RowIndex > 0) Then
-                Typename_temp = DataGridView3.Item("Column_别名", RowIndex - 1).Value
-                ChanNO_temp = DataGridView3.Item("Column_索引号", RowIndex - 1).Value
-                DataGridView3.Item("Column_别名", RowIndex).Value = Typename_temp
-                DataGridView3.Item("Column_索引号", RowIndex).Value = ChanNO_temp
-                DataGridView3.Item("Column_别名", RowIndex - 1).Value = Typename
-                DataGridView3.Item("Column_索引号", RowIndex - 1).Value = ChanNO
+                FuncName_temp = DataGridView3.Item("Column_别名", RowIndex - 1).Value
+                FuncIndex_temp = DataGridView3.Item("Column_索引号", RowIndex - 1).Value
+                DataGridView3.Item("Column_别名", RowIndex).Value = FuncName_temp
+                DataGridView3.Item("Column_索引号", RowIndex).Value = FuncIndex_temp
+                DataGridView3.Item("Column_别名", RowIndex - 1).Value = FuncName
+                DataGridView3.Item("Column_索引号", RowIndex - 1).Value = FuncIndex
 
                 DataGridView3.CurrentCell = DataGridView3.Rows(RowIndex - 1).Cells(0)
                 KeyFuncList_Save(ComboBox_侧键配置选择.SelectedIndex)
@@ -408,21 +408,21 @@ Partial Public Class Form1
 
     Private Sub Button_向下移动_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_向下移动.Click
         Dim RowIndex As Integer
-        Dim Typename_temp, Typename As String
-        Dim ChanNO_temp, ChanNO As Integer
+        Dim FuncName_temp, FuncName As String
+        Dim FuncIndex_temp, FuncIndex As Integer
         Try
             RowIndex = DataGridView3.CurrentCell.RowIndex
-            Typename = DataGridView3.Item("Column_别名", RowIndex).Value
-            ChanNO = DataGridView3.Item("Column_索引号", RowIndex).Value
+            FuncName = DataGridView3.Item("Column_别名", RowIndex).Value
+            FuncIndex = DataGridView3.Item("Column_索引号", RowIndex).Value
             ' Row RowIndex + 1 exists only while Count > RowIndex + 1; the last row cannot move
             ' down.
             If DataGridView3.Rows.Count > RowIndex + 1 Then '没有到列表尾
-                Typename_temp = DataGridView3.Item("Column_别名", RowIndex + 1).Value
-                ChanNO_temp = DataGridView3.Item("Column_索引号", RowIndex + 1).Value
-                DataGridView3.Item("Column_别名", RowIndex).Value = Typename_temp
-                DataGridView3.Item("Column_索引号", RowIndex).Value = ChanNO_temp
-                DataGridView3.Item("Column_别名", RowIndex + 1).Value = Typename
-                DataGridView3.Item("Column_索引号", RowIndex + 1).Value = ChanNO
+                FuncName_temp = DataGridView3.Item("Column_别名", RowIndex + 1).Value
+                FuncIndex_temp = DataGridView3.Item("Column_索引号", RowIndex + 1).Value
+                DataGridView3.Item("Column_别名", RowIndex).Value = FuncName_temp
+                DataGridView3.Item("Column_索引号", RowIndex).Value = FuncIndex_temp
+                DataGridView3.Item("Column_别名", RowIndex + 1).Value = FuncName
+                DataGridView3.Item("Column_索引号", RowIndex + 1).Value = FuncIndex
                 DataGridView3.CurrentCell = DataGridView3.Rows(RowIndex + 1).Cells(0)
                 KeyFuncList_Save(ComboBox_侧键配置选择.SelectedIndex)
             Else
