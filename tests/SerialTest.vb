@@ -2,8 +2,8 @@ Imports System.Diagnostics
 Imports System.Reflection
 
 ''' <summary>
-''' Issue 5, the serial link: sessions through the program's menus, buttons and dialogs with the
-''' stand-in radio on a socat pty pair (the program's end is /dev/ttyUSB9).
+''' The serial link: sessions through the program's menus, buttons and dialogs with the stand-in
+''' radio on a socat pty pair (the program's end is /dev/ttyUSB9).
 ''' </summary>
 Public Class SerialTest
     Implements IDisposable
